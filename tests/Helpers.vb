@@ -1,0 +1,167 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Threading
+Imports VersionChecker
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helpers: reach the program's private members, drive its dialogs and serve pages on 127.0.0.1.
+''' </summary>
+Friend Module Helpers
+    Private Const ANY As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    Friend Function CallPrivate(obj As Object, name As String, ParamArray args() As Object) As Object
+        Return obj.GetType().GetMethod(name, ANY).Invoke(obj, args)
+    End Function
+
+    Friend Function FieldOf(obj As Object, name As String) As Object
+        Return obj.GetType().GetField(name, ANY).GetValue(obj)
+    End Function
+
+    ''' <summary>A control or tool strip item that a form's designer declares.</summary>
+    Friend Function Item(frm As Form, name As String) As Object
+        Return frm.GetType().GetProperty(name, ANY).GetValue(frm)
+    End Function
+
+    ''' <summary>A new main form holding the list in sFile, built as the program builds it but not shown.</summary>
+    Friend Function MainWith(sFile As String) As frmMain
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        bVarious.CHANGE = False
+        bVarious.AUTO_MODE = False
+        Dim frm As New frmMain()
+        frm.CreateControl()
+        CallPrivate(frm, "LoadProject", sFile)
+        Return frm
+    End Function
+
+    Friend Function Rows(frm As frmMain) As ListView
+        Return Item(frm, "lvVer")
+    End Function
+
+    ''' <summary>Pumps the UI thread until cond holds; fails after 20 s.</summary>
+    Friend Sub WaitFor(cond As Func(Of Boolean))
+        Dim sw = Stopwatch.StartNew()
+        Do Until cond()
+            If sw.Elapsed.TotalSeconds > 20 Then Throw New TimeoutException()
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Friend Function TempFile(sName As String, sText As String) As String
+        Dim sDir = Path.Combine(Path.GetTempPath(), "vc-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(sDir)
+        Dim sFile = Path.Combine(sDir, sName)
+        If sText IsNot Nothing Then File.WriteAllText(sFile, sText)
+        Return sFile
+    End Function
+
+    Friend Function FreePort() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        FreePort = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+    End Function
+End Module
+
+''' <summary>
+''' While a modal window waits, closes each message box (keeping its text) and hands every other
+''' open form to the given action.
+''' </summary>
+Friend Class DialogDriver
+    Implements IDisposable
+    Friend ReadOnly Boxes As New List(Of String)
+    Private ReadOnly act As Action(Of Form)
+    Private WithEvents tmr As New System.Windows.Forms.Timer With {.Interval = 50}
+
+    Friend Sub New(Optional act As Action(Of Form) = Nothing)
+        Me.act = act
+        tmr.Start()
+    End Sub
+
+    Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Boxes.Add(FieldOf(f, "msgbox_text"))
+                f.Close()
+            ElseIf f.Modal AndAlso act IsNot Nothing Then
+                act(f)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>An action for a file dialog: types sFile as the name and presses Open or Save.</summary>
+    Friend Shared Function Choose(sFile As String) As Action(Of Form)
+        Return Sub(f)
+                   For Each cb In f.Controls.OfType(Of ComboBox)().Where(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                       cb.Text = sFile
+                   Next
+                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
+               End Sub
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tmr.Dispose()
+    End Sub
+End Class
+
+''' <summary>
+''' A web server on 127.0.0.1 for the tests. It serves Pages by path (a path ending in ".gz" is sent
+''' gzip-encoded), answers 404 for any other path and records each path asked for.
+''' </summary>
+Friend Class TestServer
+    Implements IDisposable
+    Friend ReadOnly Pages As New Dictionary(Of String, String)
+    Friend ReadOnly Asked As New List(Of String)
+    Friend ReadOnly Url As String = "http://127.0.0.1:" & FreePort() & "/"
+    Private ReadOnly lst As New HttpListener
+
+    Friend Sub New()
+        lst.Prefixes.Add(Url)
+        lst.Start()
+        lst.BeginGetContext(AddressOf Serve, Nothing)
+    End Sub
+
+    Private Sub Serve(ar As IAsyncResult)
+        Dim ctx As HttpListenerContext
+        Try
+            ctx = lst.EndGetContext(ar)
+            lst.BeginGetContext(AddressOf Serve, Nothing)
+        Catch
+            Return
+        End Try
+        Dim sPath = ctx.Request.Url.AbsolutePath
+        SyncLock Asked
+            Asked.Add(sPath)
+        End SyncLock
+        Dim page As String = Nothing
+        If Pages.TryGetValue(sPath, page) Then
+            Dim data = Text.Encoding.UTF8.GetBytes(page)
+            If sPath.EndsWith(".gz") Then
+                Dim ms As New MemoryStream
+                Using gz As New Compression.GZipStream(ms, Compression.CompressionMode.Compress)
+                    gz.Write(data, 0, data.Length)
+                End Using
+                data = ms.ToArray()
+                ctx.Response.AddHeader("Content-Encoding", "gzip")
+            End If
+            ctx.Response.OutputStream.Write(data, 0, data.Length)
+        Else
+            ctx.Response.StatusCode = 404
+        End If
+        ctx.Response.Close()
+    End Sub
+
+    Friend Function WasAsked(sPath As String) As Boolean
+        SyncLock Asked
+            Return Asked.Contains(sPath)
+        End SyncLock
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        lst.Close()
+    End Sub
+End Class
