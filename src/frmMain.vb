@@ -528,6 +528,7 @@ Partial Friend Class frmMain
 
             ' read downloaded data
             sOut = fromServer.ReadToEnd()
+            fromServer.Close()
 
             ' DEBUG
             If (DEBUG = True) Then
@@ -557,7 +558,7 @@ Partial Friend Class frmMain
 
         ' first string
         Dim iStarPos As Integer = sWeb.IndexOf(ver.Str_S1)
-        If (iStarPos <= 0) Then
+        If (iStarPos = -1) Then
             ' unable to locate string 1
             sIco = "WARN"
             sNewVer = "String 1 not found!"
@@ -566,7 +567,7 @@ Partial Friend Class frmMain
 
         ' second string
         iStarPos = sWeb.IndexOf(ver.Str_S2, iStarPos + ver.Str_S1.Length)
-        If (iStarPos <= 0) Then
+        If (iStarPos = -1) Then
             ' unable to locate string 2
             sIco = "WARN"
             sNewVer = "String 2 not found!"
@@ -576,7 +577,7 @@ Partial Friend Class frmMain
 
         ' end string
         Dim iEndPos As Integer = sWeb.IndexOf(ver.Str_E, iStarPos)
-        If (iEndPos <= 0) Then
+        If (iEndPos = -1) Then
             ' unable to locate end string
             sIco = "WARN"
             sNewVer = "End string not found!"
