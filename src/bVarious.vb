@@ -237,8 +237,8 @@ Module bVarious
         Dim sTmp As String
         If sArgs.Length > 1 Then
             For X As Integer = 1 To sArgs.GetUpperBound(0)
-                sTmp = sArgs(X).ToLower
-                If sTmp = "-a" Then
+                sTmp = sArgs(X)
+                If sTmp.ToLower = "-a" Then
                     AUTO_MODE = True
                 ElseIf FileExist(sTmp, True) Then
                     'mam subor
@@ -248,7 +248,7 @@ Module bVarious
         End If
         ' Without an argument the list file sits beside the executable, e.g. "c:\tools\vc.exe"
         ' gives "c:\tools\vc.ver".
-        If VER_FILE = "" Then VER_FILE = System.Windows.Forms.Application.ExecutablePath.ToLower.Replace(".exe", ".ver")
+        If VER_FILE = "" Then VER_FILE = IO.Path.ChangeExtension(System.Windows.Forms.Application.ExecutablePath, ".ver")
 
         ' The Double result is rounded into an Integer, e.g. (1920 - 801) / 2 = 559.5 becomes 560.
         iWCenter = (Screen.PrimaryScreen.Bounds.Width - frm.Width) / 2

@@ -532,9 +532,9 @@ Partial Friend Class frmMain
 
             ' DEBUG
             If (DEBUG = True) Then
-                ' The log sits next to the exe with ".log" in place of ".exe", in lower case. It
-                ' is deleted before writing, so it holds only the last page downloaded.
-                Dim sOut2 As String = Application.ExecutablePath.ToLower.Replace(".exe", ".log")
+                ' The log sits next to the exe with ".log" in place of ".exe". It is deleted
+                ' before writing, so it holds only the last page downloaded.
+                Dim sOut2 As String = IO.Path.ChangeExtension(Application.ExecutablePath, ".log")
                 If (FileExist(sOut2, False) = True) Then System.IO.File.Delete(sOut2)
                 WriteStringToFile(sOut2, sOut)
             End If
