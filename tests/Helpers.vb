@@ -26,15 +26,64 @@ Friend Module Helpers
         Return frm.GetType().GetProperty(name, ANY).GetValue(frm)
     End Function
 
-    ''' <summary>A new main form holding the list in sFile, built as the program builds it but not shown.</summary>
-    Friend Function MainWith(sFile As String) As frmMain
-        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+    ''' <summary>
+    ''' A main form shown as the program shows it, with sFile as its list and bAuto as "-a" would
+    ''' set it. The boxes that its start shows for the test host's own arguments are closed. The
+    ''' debug log is turned off.
+    ''' </summary>
+    Friend Function MainWith(sFile As String, Optional bAuto As Boolean = False) As frmMain
+        SaveSetting("Version Checker", "Settings", "Debug", "0")
+        bVarious.VER_FILE = sFile
         bVarious.CHANGE = False
-        bVarious.AUTO_MODE = False
+        bVarious.AUTO_MODE = bAuto
         Dim frm As New frmMain()
-        frm.CreateControl()
-        CallPrivate(frm, "LoadProject", sFile)
+        Using New DialogDriver()
+            frm.Show()
+        End Using
         Return frm
+    End Function
+
+    Friend Sub Click(frm As Form, name As String)
+        CType(Item(frm, name), ToolStripItem).PerformClick()
+    End Sub
+
+    Friend Function Status(frm As frmMain) As String
+        Return CType(Item(frm, "SB_STATUS"), ToolStripStatusLabel).Text
+    End Function
+
+    Friend Function Captions(frm As frmMain) As String()
+        Return Rows(frm).Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
+    End Function
+
+    Friend Function Icons(frm As frmMain) As String()
+        Return Rows(frm).Items.Cast(Of ListViewItem)().Select(Function(i) i.ImageKey).ToArray()
+    End Function
+
+    ''' <summary>A page on which the patterns &lt;b&gt;Ver, &lt;i&gt; and &lt;/i&gt; find sVersion.</summary>
+    Friend Function Page(sVersion As String) As String
+        Return "<b>Ver</b> <i>" & sVersion & "</i>"
+    End Function
+
+    ''' <summary>A list file of entries "caption|page|known version" on srv, each with the patterns of Page.</summary>
+    Friend Function ListFile(srv As TestServer, ParamArray entries() As String) As String
+        Dim lines = entries.Select(Function(e) e.Split("|"c)).Select(Function(p) p(0) & "|" & srv.Url & p(1) & "|<b>Ver|<i>|</i>|" & p(2))
+        Return TempFile("List.ver", String.Join(vbLf, lines) & vbLf)
+    End Function
+
+    ''' <summary>A copy of the built program in a new folder whose path has capitals; gives the executable.</summary>
+    Friend Function CopyProgram() As String
+        Dim sFrom = Path.GetDirectoryName(New Uri(GetType(frmMain).Assembly.CodeBase).LocalPath)
+        Dim sExe = TempFile(Path.Combine("Tools", "VersionChecker.exe"), Nothing)
+        Directory.CreateDirectory(Path.GetDirectoryName(sExe))
+        For Each sFile In Directory.GetFiles(sFrom)
+            File.Copy(sFile, Path.Combine(Path.GetDirectoryName(sExe), Path.GetFileName(sFile)))
+        Next
+        Return sExe
+    End Function
+
+    Friend Function RunProgram(sExe As String, ParamArray args() As String) As Process
+        Dim sArgs = String.Join(" ", {sExe}.Concat(args).Select(Function(a) """" & a & """"))
+        Return Process.Start(New ProcessStartInfo("mono", sArgs) With {.UseShellExecute = False})
     End Function
 
     Friend Function Rows(frm As frmMain) As ListView
@@ -75,6 +124,7 @@ Friend Class DialogDriver
     Implements IDisposable
     Friend ReadOnly Boxes As New List(Of String)
     Private ReadOnly act As Action(Of Form)
+    Private busy As Boolean
     Private WithEvents tmr As New System.Windows.Forms.Timer With {.Interval = 50}
 
     Friend Sub New(Optional act As Action(Of Form) = Nothing)
@@ -82,15 +132,20 @@ Friend Class DialogDriver
         tmr.Start()
     End Sub
 
+    ''' <summary>Only the topmost modal window is handled, and the action runs after the tick.</summary>
     Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
-        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.GetType().Name = "MessageBoxForm" Then
-                Boxes.Add(FieldOf(f, "msgbox_text"))
-                f.Close()
-            ElseIf f.Modal AndAlso act IsNot Nothing Then
-                act(f)
-            End If
-        Next
+        Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(o) o.Modal)
+        If f Is Nothing Then Return
+        If f.GetType().Name = "MessageBoxForm" Then
+            Boxes.Add(FieldOf(f, "msgbox_text"))
+            f.Close()
+        ElseIf act IsNot Nothing AndAlso Not busy Then
+            busy = True
+            f.BeginInvoke(New MethodInvoker(Sub()
+                                                act(f)
+                                                busy = False
+                                            End Sub))
+        End If
     End Sub
 
     ''' <summary>An action for a file dialog: types sFile as the name and presses Open or Save.</summary>
@@ -148,6 +203,7 @@ Friend Class TestServer
                 data = ms.ToArray()
                 ctx.Response.AddHeader("Content-Encoding", "gzip")
             End If
+            ctx.Response.ContentLength64 = data.Length
             ctx.Response.OutputStream.Write(data, 0, data.Length)
         Else
             ctx.Response.StatusCode = 404
