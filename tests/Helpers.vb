@@ -11,6 +11,8 @@ Imports VersionChecker
 ''' Test helpers: reach the program's private members, drive its dialogs and serve pages on 127.0.0.1.
 ''' </summary>
 Friend Module Helpers
+    ''' <summary>A list of three entries after a comment line; their pages are never fetched.</summary>
+    Friend Const LIST As String = "# list" & vbLf & "Alpha|http://127.0.0.1:1/a|<b>|<i>|</i>|1.0" & vbLf & "Beta|http://127.0.0.1:1/b|<b>|<i>|</i>|2.0" & vbLf & "Gamma|http://127.0.0.1:1/c|<b>|<i>|</i>|3.0" & vbLf
     Private Const ANY As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
 
     Friend Function CallPrivate(obj As Object, name As String, ParamArray args() As Object) As Object

@@ -3,8 +3,6 @@ Imports VersionChecker
 
 ''' <summary>One test a job of ../shared/JOBS.md, each through the program's own forms and handlers.</summary>
 Public Class JobTests
-    Private Const LIST As String = "# list" & vbLf & "Alpha|http://127.0.0.1:1/a|<b>|<i>|</i>|1.0" & vbLf & "Beta|http://127.0.0.1:1/b|<b>|<i>|</i>|2.0" & vbLf & "Gamma|http://127.0.0.1:1/c|<b>|<i>|</i>|3.0" & vbLf
-
     <Fact>
     Public Sub StartsWithTheListNamedOnTheCommandLine()
         Using srv As New TestServer

@@ -4,8 +4,6 @@ Imports VersionChecker
 
 ''' <summary>The rules, branches and error paths that the jobs rest on.</summary>
 Public Class RuleTests
-    Private Const LIST As String = "Alpha|http://127.0.0.1:1/a|<b>|<i>|</i>|1.0" & vbLf & "Beta|http://127.0.0.1:1/b|<b>|<i>|</i>|2.0" & vbLf & "Gamma|http://127.0.0.1:1/c|<b>|<i>|</i>|3.0" & vbLf
-
     <Theory>
     <InlineData("<b>Ver</b> <i>2.0</i>", "1.0", "NEW", "2.0")>
     <InlineData("x <b>Ver</b> <i>1.0</i>", "1.0", "OK", "")>
