@@ -126,7 +126,7 @@ Module bVarious
             Else
                 'mam priponu
                 'pokusit sa najst filter pre priponu
-                fltIdx = FilterLookup(FDescAndFExt, "*" & extFile)
+                fltIdx = FilterLookup(FDescAndFExt, "*" & LCase(extFile))
                 If fltIdx = -1 Then
                     'nenasiel sa filter s hladanou priponou
                     'takze hladam pre vsetky subory
@@ -216,6 +216,7 @@ Module bVarious
             app.StartInfo.Arguments = sParam
             ' The process is started and not waited for.
             app.Start()
+            app.Dispose()
             app = Nothing
         Catch ex As Exception
             MsgBox("Problem to run:" & vbLf & sPath & vbLf & vbLf & ex.Message, MsgBoxStyle.Exclamation, APP_NAME)

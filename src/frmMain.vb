@@ -543,6 +543,8 @@ Partial Friend Class frmMain
             ' return error
             sOut = ex.Message
             Return False
+        Finally
+            request.Dispose()
         End Try
     End Function
 
