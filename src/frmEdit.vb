@@ -26,7 +26,7 @@ Public Class frmEdit
             ver.VerOld = txtInit.Text.Trim()
             ' Every save, edits included, resets the icon and the found version.
             ver.ToolTip = ver.Www
-            ver.Ico = "UNK"
+            ver.Ico = ICO_UNK
             ver.VerNew = ""
             Me.DialogResult = DialogResult.OK
             Me.Close()

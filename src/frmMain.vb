@@ -14,12 +14,12 @@ Partial Friend Class frmMain
         Text = "Version Checker"
 
         ' load icons
-        IL.Images.Add("OK", My.Resources.StatusOK)
-        IL.Images.Add("UNK", My.Resources.StatusUnk)
-        IL.Images.Add("NEW", My.Resources.StatusUpdate)
-        IL.Images.Add("ERR", My.Resources.StatusError)
-        IL.Images.Add("WARN", My.Resources.StatusWarning)
-        IL.Images.Add("RUN", My.Resources.Www)
+        IL.Images.Add(ICO_OK, My.Resources.StatusOK)
+        IL.Images.Add(ICO_UNK, My.Resources.StatusUnk)
+        IL.Images.Add(ICO_NEW, My.Resources.StatusUpdate)
+        IL.Images.Add(ICO_ERR, My.Resources.StatusError)
+        IL.Images.Add(ICO_WARN, My.Resources.StatusWarning)
+        IL.Images.Add(ICO_RUN, My.Resources.Www)
 
         ' load VER file
         If (FileExist(VER_FILE, False) = True) Then Call LoadProject(VER_FILE)
@@ -88,7 +88,7 @@ Partial Friend Class frmMain
     Private Sub EnableConfirm()
         If (lvVer.SelectedItems.Count = 0) Then Exit Sub
         ' Confirm is enabled only for rows showing a new version.
-        mnuConfirm.Enabled = (CType(lvVer.SelectedItems(0).Tag, stVER).Ico = "NEW")
+        mnuConfirm.Enabled = (CType(lvVer.SelectedItems(0).Tag, stVER).Ico = ICO_NEW)
         cmuConfirm.Enabled = mnuConfirm.Enabled
         tsConfirm.Enabled = mnuConfirm.Enabled
     End Sub
@@ -308,7 +308,7 @@ Partial Friend Class frmMain
             ver.Str_E = sRows(4)
             ver.VerOld = sRows(5)
             ver.VerNew = ""
-            ver.Ico = "UNK"
+            ver.Ico = ICO_UNK
             ver.ToolTip = ver.Www
             itm = New ListViewItem(New String() {"", "", ""})
             lvVer.Items.Add(itm)
@@ -350,7 +350,7 @@ Partial Friend Class frmMain
         For Each itm As ListViewItem In lvVer.Items
             ver = itm.Tag
             sFileData &= ver.Caption & "|" & ver.Www & "|" & ver.Str_S1 & "|" & ver.Str_S2 & "|" & ver.Str_E & "|" ' data
-            If (ver.Ico = "NEW" And (AUTO_CONFIRM = True Or ver.Confirmed = True)) Then
+            If (ver.Ico = ICO_NEW And (AUTO_CONFIRM = True Or ver.Confirmed = True)) Then
                 sFileData &= ver.VerNew
                 ' Marks the list changed so the save on closing writes the new version.
                 CHANGE = True ' they ask for confirm, then item was CONF -> save it
@@ -392,7 +392,7 @@ Partial Friend Class frmMain
             ' consider all
             SB_BAR.Maximum = lvVer.Items.Count
             For Each itm As ListViewItem In lvVer.Items
-                itm.ImageKey = "UNK"
+                itm.ImageKey = ICO_UNK
                 ver = itm.Tag
                 col.Add(ver)
             Next itm
@@ -420,7 +420,7 @@ Partial Friend Class frmMain
         ' check all items async
         For Each ver In col
             sData = ""
-            sIco = "RUN"
+            sIco = ICO_RUN
             sNewVer = ""
 
             ' update item icon & backcolor
@@ -432,7 +432,7 @@ Partial Friend Class frmMain
                 ExtractVersion(ver, sData, sIco, sNewVer)
             Else
                 ' internet error
-                sIco = "ERR"
+                sIco = ICO_ERR
                 sNewVer = sData
                 ver.ToolTip = sData
             End If
@@ -458,10 +458,10 @@ Partial Friend Class frmMain
         Status(ver.Caption, ver.Id + 1)
 
         ' update ListView icon & status
-        If (ver.Ico = "NEW") Then
+        If (ver.Ico = ICO_NEW) Then
             ' changed or new item
             NEW_CNT += 1
-        ElseIf (ver.Ico = "WARN" Or ver.Ico = "ERR") Then
+        ElseIf (ver.Ico = ICO_WARN Or ver.Ico = ICO_ERR) Then
             PROBLEM_CNT += 1
         End If
 
@@ -562,7 +562,7 @@ Partial Friend Class frmMain
         Dim iStarPos As Integer = sWeb.IndexOf(ver.Str_S1)
         If (iStarPos = -1) Then
             ' unable to locate string 1
-            sIco = "WARN"
+            sIco = ICO_WARN
             sNewVer = "String 1 not found!"
             Exit Sub
         End If
@@ -571,7 +571,7 @@ Partial Friend Class frmMain
         iStarPos = sWeb.IndexOf(ver.Str_S2, iStarPos + ver.Str_S1.Length)
         If (iStarPos = -1) Then
             ' unable to locate string 2
-            sIco = "WARN"
+            sIco = ICO_WARN
             sNewVer = "String 2 not found!"
             Exit Sub
         End If
@@ -581,7 +581,7 @@ Partial Friend Class frmMain
         Dim iEndPos As Integer = sWeb.IndexOf(ver.Str_E, iStarPos)
         If (iEndPos = -1) Then
             ' unable to locate end string
-            sIco = "WARN"
+            sIco = ICO_WARN
             sNewVer = "End string not found!"
             Exit Sub
         End If
@@ -591,11 +591,11 @@ Partial Friend Class frmMain
         ' Exact, case-sensitive comparison; an equal version shows OK and a blank New column.
         If (ver.VerOld = sNewVer) Then
             ' version is equal to version string (NEW=different)
-            sIco = "OK"
+            sIco = ICO_OK
             sNewVer = ""
         Else
             ' versions are different
-            sIco = "NEW"
+            sIco = ICO_NEW
         End If
     End Sub
 
