@@ -37,7 +37,7 @@ Public Class frmEdit
         text = txtBox.Text
         If bTrim Then text = text.Trim()
         If text = "" Then
-            MsgBox("Please enter " & txtBox.Tag.ToString() & "!", MsgBoxStyle.Exclamation, "Version Checker")
+            MsgBox("Please enter " & txtBox.Tag.ToString() & "!", MsgBoxStyle.Exclamation, APP_NAME)
             txtBox.Focus()
             CheckEmpty = True
             Exit Function

@@ -11,7 +11,7 @@ Partial Friend Class frmMain
     Private Sub frMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' load program settings
         bVarious.LoadSettings(Me, "Main")
-        Text = "Version Checker"
+        Text = APP_NAME
 
         ' load icons
         IL.Images.Add(ICO_OK, My.Resources.StatusOK)
@@ -36,9 +36,9 @@ Partial Friend Class frmMain
         colNew.Width = (lvVer.Width - colDesc.Width) - colOld.Width - 25
         ' Widths saved on closing override the computed ones; the computed ones serve only as
         ' defaults.
-        colDesc.Width = GetSetting("Version Checker", "Settings", "col1", CStr(colDesc.Width))
-        colOld.Width = GetSetting("Version Checker", "Settings", "col2", CStr(colOld.Width))
-        colNew.Width = GetSetting("Version Checker", "Settings", "col3", CStr(colNew.Width))
+        colDesc.Width = GetSetting(APP_NAME, SETT_STR, "col1", CStr(colDesc.Width))
+        colOld.Width = GetSetting(APP_NAME, SETT_STR, "col2", CStr(colOld.Width))
+        colNew.Width = GetSetting(APP_NAME, SETT_STR, "col3", CStr(colNew.Width))
         lvVer.EndUpdate()
 
         'autostart check
@@ -50,9 +50,9 @@ Partial Friend Class frmMain
         Call bVarious.SaveWindowPosition(Me, "Main")
 
         ' save List View Column widths
-        SaveSetting("Version Checker", "Settings", "col1", CStr(colDesc.Width))
-        SaveSetting("Version Checker", "Settings", "col2", CStr(colOld.Width))
-        SaveSetting("Version Checker", "Settings", "col3", CStr(colNew.Width))
+        SaveSetting(APP_NAME, SETT_STR, "col1", CStr(colDesc.Width))
+        SaveSetting(APP_NAME, SETT_STR, "col2", CStr(colOld.Width))
+        SaveSetting(APP_NAME, SETT_STR, "col3", CStr(colNew.Width))
 
         ' save project if needed
         SaveProject(VER_FILE, False)
@@ -277,7 +277,7 @@ Partial Friend Class frmMain
         Dim sTime As String = Format(DateAdd(DateInterval.Second, My.Application.Info.Version.Revision * 2, New DateTime(2000, 1, 1)), "t")
         ' Strings.Right(sDate, 4) takes the year only while the short date format ends in a
         ' four-digit year.
-        MsgBox("Version Checker" & APP_VER & " (" & sDate & " " & sTime & ")" & vbLf & _
+        MsgBox(APP_NAME & APP_VER & " (" & sDate & " " & sTime & ")" & vbLf & _
                "Mail: author@mail.example" & vbLf & _
                "http://www.homepage.example" & vbLf & _
                "Copyright © " & Strings.Right(sDate, 4) & " Sample Author", MsgBoxStyle.Information, "About")
@@ -511,7 +511,7 @@ Partial Friend Class frmMain
         Try
             ' request string data
             request.Headers.Add(HttpRequestHeader.AcceptEncoding, "identity")
-            request.Headers.Add(HttpRequestHeader.UserAgent, "Version Checker" & APP_VER)
+            request.Headers.Add(HttpRequestHeader.UserAgent, APP_NAME & APP_VER)
             ' Lets the OS choose the TLS version; the setting applies to the whole process.
             ServicePointManager.SecurityProtocol = SecurityProtocolType.SystemDefault
             Dim stream = request.OpenRead(sURL)

@@ -2,13 +2,13 @@ Friend Class frmSet
     Private Sub cmdSAVE_Click(sender As Object, e As EventArgs) Handles cmdSAVE.Click
         bVarious.SAVE_POS = Me.chkPosition.Checked
         ' Each flag goes to the global first, then is stored as "1" or "0".
-        SaveSetting("Version Checker", "Settings", "SavePos", If(bVarious.SAVE_POS, "1", "0"))
+        SaveSetting(APP_NAME, SETT_STR, "SavePos", If(bVarious.SAVE_POS, "1", "0"))
 
         bVarious.DEBUG = Me.chkDebug.Checked
-        SaveSetting("Version Checker", "Settings", "Debug", If(bVarious.DEBUG, "1", "0"))
+        SaveSetting(APP_NAME, SETT_STR, "Debug", If(bVarious.DEBUG, "1", "0"))
 
         bVarious.AUTO_CONFIRM = raAutomatic.Checked
-        SaveSetting("Version Checker", "Settings", "Automatic", If(bVarious.AUTO_CONFIRM, "1", "0"))
+        SaveSetting(APP_NAME, SETT_STR, "Automatic", If(bVarious.AUTO_CONFIRM, "1", "0"))
         Me.Close()
     End Sub
 
