@@ -201,9 +201,8 @@ Module bVarious
     End Function
     Friend Function WriteStringToFile(ByVal sFile As String, ByRef sTmp As String) As Boolean
         Try
-            Dim utf8 As Encoding = Encoding.UTF8
             ' Encoding.UTF8 writes a byte order mark. An existing file is overwritten.
-            File.WriteAllText(sFile, sTmp, utf8)
+            File.WriteAllText(sFile, sTmp, Encoding.UTF8)
             WriteStringToFile = True
         Catch eX As Exception
             MsgBox("Error saving '" & sFile & "'." & vbLf & eX.Message, MsgBoxStyle.Critical, APP_NAME)
