@@ -534,9 +534,9 @@ Partial Friend Class frmMain
             If (DEBUG = True) Then
                 ' The log sits next to the exe with ".log" in place of ".exe". It is deleted
                 ' before writing, so it holds only the last page downloaded.
-                Dim sOut2 As String = IO.Path.ChangeExtension(Application.ExecutablePath, ".log")
-                If (FileExist(sOut2, False) = True) Then System.IO.File.Delete(sOut2)
-                WriteStringToFile(sOut2, sOut)
+                Dim sLogFile As String = IO.Path.ChangeExtension(Application.ExecutablePath, ".log")
+                If (FileExist(sLogFile, False) = True) Then System.IO.File.Delete(sLogFile)
+                WriteStringToFile(sLogFile, sOut)
             End If
             Return True
         Catch ex As Exception
